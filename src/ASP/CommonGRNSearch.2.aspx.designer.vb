@@ -5,36 +5,6 @@ Namespace ASP
 Partial Public Class pharmacystore_commongrnsearch_aspx
     Inherits Global.PharmacyStore_CommonGRNSearch
 
-    '''<summary>
-    '''rptQuotation control.
-    '''</summary>
-    Protected WithEvents rptQuotation As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''divSupQuotation control.
-    '''</summary>
-    Protected WithEvents divSupQuotation As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''divQuotation control.
-    '''</summary>
-    Protected WithEvents divQuotation As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''rptsupPO control.
-    '''</summary>
-    Protected WithEvents rptsupPO As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''divPO control.
-    '''</summary>
-    Protected WithEvents divPO As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''rptsupTempGRN control.
-    '''</summary>
-    Protected WithEvents rptsupTempGRN As Global.System.Web.UI.WebControls.Repeater
-
     Public Sub __DataBind__control27(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim Container As System.Web.UI.WebControls.RepeaterItem
         Dim target As System.Web.UI.DataBoundLiteralControl = CType(sender, System.Web.UI.DataBoundLiteralControl)

@@ -8,60 +8,6 @@ Namespace ASP
 Partial Public Class pharmacystore_commongrnsearch_aspx
     Inherits Global.PharmacyStore_CommonGRNSearch
     
-    '''<summary>
-    '''rptpurPO control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptpurPO As Global.System.Web.UI.WebControls.Repeater
-    
-    '''<summary>
-    '''divpurPO control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divpurPO As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-    
-    '''<summary>
-    '''rptpurTempGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptpurTempGRN As Global.System.Web.UI.WebControls.Repeater
-    
-    '''<summary>
-    '''divpurTempGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divpurTempGRN As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-    
-    '''<summary>
-    '''rptpurGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptpurGRN As Global.System.Web.UI.WebControls.Repeater
-    
-    '''<summary>
-    '''divpurGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divpurGRN As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptpurPO() As Repeater
         Dim result As Repeater

@@ -9,42 +9,6 @@ Namespace ASP
 Partial Public Class pharmacystore_commongrnsearch_aspx
     Inherits Global.PharmacyStore_CommonGRNSearch
 
-    '''<summary>
-    '''rptdetailTGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptdetailTGRN As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''divdetailTGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divdetailTGRN As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
-    '''<summary>
-    '''rptDetailGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents rptDetailGRN As Global.System.Web.UI.WebControls.Repeater
-
-    '''<summary>
-    '''divdetailGRN control.
-    '''</summary>
-    '''<remarks>
-    '''Auto-generated field.
-    '''To modify move field declaration from designer file to code-behind file.
-    '''</remarks>
-    Protected WithEvents divdetailGRN As Global.System.Web.UI.HtmlControls.HtmlGenericControl
-
     Public Sub __DataBind__control67(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim target As DataBoundLiteralControl = CType(sender, DataBoundLiteralControl)
         Dim container As RepeaterItem = CType(target.BindingContainer, RepeaterItem)
