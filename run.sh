@@ -87,7 +87,7 @@ http {
 EOF
     nginx -c "$state/nginx.conf"
     for attempt in $(seq 60); do
-        curl -s -o /dev/null "http://127.0.0.1:8480/Login.aspx" && return 0
+        curl -sf -o /dev/null "http://127.0.0.1:8480/Login.aspx" && return 0
         sleep 1
     done
     echo "run.sh: the host did not answer; see $state/mono.log" >&2

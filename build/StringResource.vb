@@ -5,13 +5,13 @@ Imports System.Text.RegularExpressions
 ' Writes the page's string resource, which CreateResourceBasedLiteralControl and
 ' WriteUTF8ResourceString read at fixed offsets, as a Win32 .res file: an empty entry, then one
 ' entry of type 0xEBB, name 101. The source holds the pieces, each after a line "@@<offset>";
-' every piece is padded with spaces up to the offset of the next one.
+' every piece is padded with spaces up to the offset of the next one. What stands before the first
+' such line is a note for the reader.
 ' Usage: StringResource <source .txt> <output .res>
 Module StringResource
     Function Main(ByVal args() As String) As Integer
         Dim text As New StringBuilder()
-        For Each piece As String In Regex.Split(File.ReadAllText(args(0)), "^@@", RegexOptions.Multiline)
-            If piece.Length = 0 Then Continue For
+        For Each piece As String In Regex.Split(File.ReadAllText(args(0)), "^@@", RegexOptions.Multiline).Skip(1)
             Dim lineEnd As Integer = piece.IndexOf(vbLf)
             Dim offset As Integer = CInt(piece.Substring(0, If(lineEnd < 0, piece.Length, lineEnd)).Trim())
             If text.Length > offset Then
