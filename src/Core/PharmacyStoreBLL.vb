@@ -116,15 +116,14 @@ Namespace Cylaza.Mediware.CAS.Core
             Return If(table.Rows.Count = 0, "N", table.Rows(0)(0).ToString())
         End Function
 
-        ' The item lines of a request (srcSlno), with the stock of the counter (ITN_QOH, one row a
-        ' batch) and of the requesting unit (PQOH), and the quantity still to issue (BALQTY).
+        ' The item lines of a request (srcSlno), with the stock of the counter (ITN_QOH) and of the
+        ' requesting unit (PQOH), and the quantity still to issue (BALQTY).
         Public Function GetRequestItemsBatches(ByVal srcSlno As String, ByVal counter As String, ByVal approve As String, ByVal ouCode As String, ByVal itcode As String, ByVal batchNo As String) As DataTable
             Return GetTable("SELECT i.itc_desc, (SELECT coalesce(sum(s.itn_qoh), 0) FROM stock s WHERE s.ou_code = @p1 AND s.it_code = l.it_code) AS itn_qoh," &
                 " (SELECT coalesce(sum(s.itn_qoh), 0) FROM stock s WHERE s.ou_code = @p3 AND s.it_code = l.it_code) AS pqoh," &
                 " l.srn_qty, l.iss_qty, l.it_code, l.srn_supqty, CASE WHEN @p2 = 'Y' THEN l.srn_supqty ELSE l.srn_qty END - l.iss_qty AS balqty," &
-                " i.itn_strip, i.itn_pack, i.itc_alias, l.src_uomtype, l.srn_uomqty, i.mcc_batchrqd, b.itc_batchno, b.itd_expdate, b.itn_qoh AS batch_qoh" &
-                " FROM store_request_line l JOIN item i ON i.it_code = l.it_code LEFT JOIN stock b ON b.ou_code = @p1 AND b.it_code = l.it_code AND b.itn_qoh > 0" &
-                " WHERE l.src_slno::text = @p0 ORDER BY l.srn_slno, b.itd_expdate", srcSlno, counter, approve, ouCode)
+                " i.itn_strip, i.itn_pack, i.itc_alias, l.src_uomtype, l.srn_uomqty, i.mcc_batchrqd" &
+                " FROM store_request_line l JOIN item i ON i.it_code = l.it_code WHERE l.src_slno::text = @p0 ORDER BY l.srn_slno", srcSlno, counter, approve, ouCode)
         End Function
 
         ' The counter's items whose name (or, byCode, code) starts with word: IT_CODE and a label
