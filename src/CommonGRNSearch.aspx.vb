@@ -322,10 +322,12 @@ Public Class PharmacyStore_CommonGRNSearch
             SearchitemText = hidsearchtxt.Value
             If ddlsearchWise.SelectedValue = "0" Or ddlsearchWise.SelectedValue = "1" Then
                 If Not objGenFun.ConvertToDate(txtDateFrom.Value.Trim(), dateFrom, "dd/MM/yyyy") Then
-                    Throw New Exception("Invalid From Date")
+                    objGenFun.RunScript(Me, "ShowError('Warning','Invalid From Date');", True)
+                    Return
                 End If
                 If Not objGenFun.ConvertToDate(txtDateTo.Value.Trim(), dateTo, "dd/MM/yyyy") Then
-                    Throw New Exception("Invalid To Date")
+                    objGenFun.RunScript(Me, "ShowError('Warning','Invalid To Date');", True)
+                    Return
                 End If
             End If
             If dateFrom > dateTo Then
@@ -534,10 +536,12 @@ Public Class PharmacyStore_CommonGRNSearch
         SearchWise = ddlsearchWise.SelectedValue.Trim()
         If ddlsearchWise.SelectedValue = "0" Or ddlsearchWise.SelectedValue = "1" Then
             If Not objGenFun.ConvertToDate(txtDateFrom.Value.Trim(), dateFrom, "dd/MM/yyyy") Then
-                Throw New Exception("Invalid From Date")
+                objGenFun.RunScript(Me, "ShowError('Warning','Invalid From Date');", True)
+                Return
             End If
             If Not objGenFun.ConvertToDate(txtDateTo.Value.Trim(), dateTo, "dd/MM/yyyy") Then
-                Throw New Exception("Invalid To Date")
+                objGenFun.RunScript(Me, "ShowError('Warning','Invalid To Date');", True)
+                Return
             End If
         End If
 
