@@ -12,7 +12,6 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control19() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(13, 12)
         literal.TemplateControl = Me
         literal.SetStaticString(0, vbCrLf & "                                    <tr data-slno='")
@@ -29,8 +28,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         literal.SetStaticString(11, "' data-type='")
         literal.SetStaticString(12, "' class=""btnIndentView NewButton rowbutton"" style=""padding: 0px;margin-top: 1px;margin-bottom: 1px; margin-right: 6px;"">" & vbCrLf & "                                    </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler literal.DataBinding, AddressOf Me.__DataBind__control19
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control19(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -54,67 +52,60 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control18(ByVal __ctrl As Control)
         Dim itemLiteral As DataBoundLiteralControl = Me.__BuildControl__control19()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(itemLiteral)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control20(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlrptIndentReq() As Repeater
-        Dim result As Repeater
         Dim built As New Repeater()
         rptIndentReq = built
         built.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control17))
         built.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control18))
         built.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control20))
         built.ID = "rptIndentReq"
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivPending() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim built As New HtmlGenericControl("div")
         divPending = built
         built.ID = "divPending"
         Dim indentRepeater As Repeater
-        Dim parser As IParserAccessor = CType(built, IParserAccessor)
+        Dim parser As IParserAccessor = built
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                            "))
         indentRepeater = Me.__BuildControlrptIndentReq()
         parser.AddParsedSubObject(indentRepeater)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivHeadIssueDetails() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim built As New HtmlGenericControl("div")
         divHeadIssueDetails = built
         built.ID = "divHeadIssueDetails"
         CType(built, IAttributeAccessor).SetAttribute("class", "SubText")
-        Dim parser As IParserAccessor = CType(built, IParserAccessor)
+        Dim parser As IParserAccessor = built
         parser.AddParsedSubObject(New LiteralControl("Store Issue Details"))
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control21(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(39338, 1792, True))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control23() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(10, 9)
         literal.TemplateControl = Me
         literal.SetStaticString(0, vbCrLf & "                                    <tr  data-itcode='")
@@ -128,8 +119,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         literal.SetStaticString(8, vbCrLf & "                                        </td>" & vbCrLf & "                                           <td style='text-align: left; padding-left: 100px;'>" & vbCrLf & "                                       ")
         literal.SetStaticString(9, vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler literal.DataBinding, AddressOf Me.__DataBind__control23
-        result = literal
-        Return result
+        Return literal
     End Function
 
     Public Sub __DataBind__control23(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -150,32 +140,29 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control22(ByVal __ctrl As Control)
         Dim itemLiteral As DataBoundLiteralControl = Me.__BuildControl__control23()
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(itemLiteral)
     End Sub
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control24(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControlrptIssueDetail() As Repeater
-        Dim result As Repeater
         Dim built As New Repeater()
         rptIssueDetail = built
         built.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control21))
         built.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control22))
         built.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf Me.__BuildControl__control24))
         built.ID = "rptIssueDetail"
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivIndentReq() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim built As New HtmlGenericControl("div")
         divIndentReq = built
         built.TemplateControl = Me
@@ -183,7 +170,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         CType(built, IAttributeAccessor).SetAttribute("style", "height: 200px; overflow: hidden; border: solid 1px #E0DCDC; margin-top: 2px;")
         Dim pendingDiv, issueHeadDiv As HtmlGenericControl
         Dim issueRepeater As Repeater
-        Dim parser As IParserAccessor = CType(built, IParserAccessor)
+        Dim parser As IParserAccessor = built
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
         pendingDiv = Me.__BuildControldivPending()
         parser.AddParsedSubObject(pendingDiv)
@@ -194,33 +181,29 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         issueRepeater = Me.__BuildControlrptIssueDetail()
         parser.AddParsedSubObject(issueRepeater)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                           </div>" & vbCrLf & vbCrLf & " "))
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Function __BuildControldivHeadSupplier() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim built As New HtmlGenericControl("div")
         divHeadSupplier = built
         built.TemplateControl = Me
         CType(built, IAttributeAccessor).SetAttribute("class", "SubText")
         built.ID = "divHeadSupplier"
-        Dim parser As IParserAccessor = CType(built, IParserAccessor)
+        Dim parser As IParserAccessor = built
         parser.AddParsedSubObject(New LiteralControl("Supplier Details"))
-        result = built
-        Return result
+        Return built
     End Function
 
     <DebuggerNonUserCode()>
     Private Sub __BuildControl__control25(ByVal __ctrl As Control)
-        Dim parser As IParserAccessor = CType(__ctrl, IParserAccessor)
+        Dim parser As IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(41130, 1625, True))
     End Sub
 
     <DebuggerNonUserCode()>
     Private Function __BuildControl__control27() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim literal As New DataBoundLiteralControl(10, 9)
         literal.TemplateControl = Me
         literal.SetStaticString(0, vbCrLf & "                                    <tr data-slno='")
@@ -234,8 +217,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         literal.SetStaticString(8, vbCrLf & "                                        </td>" & vbCrLf & "                                       <td style='text-align: right;'>" & vbCrLf & "                                       <img src=""../img/view.png"" alt="""" title=""Click here to view quotation details""  data-slno='")
         literal.SetStaticString(9, "'  class=""btnQuotationView NewButton rowbutton"" style=""padding: 0px;margin-top: 1px;margin-bottom: 1px; margin-right: 6px;"">" & vbCrLf & "                                       </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler literal.DataBinding, AddressOf Me.__DataBind__control27
-        result = literal
-        Return result
+        Return literal
     End Function
 End Class
 End Namespace

@@ -10,20 +10,17 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptpurPO() As Repeater
-        Dim result As Repeater
         Dim ctrl As New Repeater()
         rptpurPO = ctrl
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control41))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control42))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control44))
         ctrl.ID = "rptpurPO"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivpurPO() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         divpurPO = ctrl
         ctrl.ID = "divpurPO"
@@ -33,8 +30,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         repeater = __BuildControlrptpurPO()
         parser.AddParsedSubObject(repeater)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -45,7 +41,6 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control47() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(16, 15)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                    <tr data-docno='")
@@ -65,8 +60,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         ctrl.SetStaticString(14, vbCrLf & "                                            ")
         ctrl.SetStaticString(15, vbCrLf & "                                            " & vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control47
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBind__control47(ByVal sender As Object, ByVal e As EventArgs)
@@ -105,20 +99,17 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptpurTempGRN() As Repeater
-        Dim result As Repeater
         Dim ctrl As New Repeater()
         rptpurTempGRN = ctrl
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control45))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control46))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control48))
         ctrl.ID = "rptpurTempGRN"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivpurTempGRN() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         divpurTempGRN = ctrl
         ctrl.ID = "divpurTempGRN"
@@ -128,8 +119,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         repeater = __BuildControlrptpurTempGRN()
         parser.AddParsedSubObject(repeater)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -140,7 +130,6 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control51() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(14, 13)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & "                                    <tr data-docno='")
@@ -158,8 +147,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         ctrl.SetStaticString(12, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td>" & vbCrLf & "                                            ")
         ctrl.SetStaticString(13, vbCrLf & "                                        </td>" & vbCrLf & "                                    </tr>" & vbCrLf & "                                ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control51
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     Public Sub __DataBind__control51(ByVal sender As Object, ByVal e As EventArgs)
@@ -196,20 +184,17 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControlrptpurGRN() As Repeater
-        Dim result As Repeater
         Dim ctrl As New Repeater()
         rptpurGRN = ctrl
         ctrl.HeaderTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control49))
         ctrl.ItemTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control50))
         ctrl.FooterTemplate = New CompiledTemplateBuilder(New BuildTemplateMethod(AddressOf __BuildControl__control52))
         ctrl.ID = "rptpurGRN"
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControldivpurGRN() As HtmlGenericControl
-        Dim result As HtmlGenericControl
         Dim ctrl As New HtmlGenericControl("div")
         divpurGRN = ctrl
         ctrl.ID = "divpurGRN"
@@ -219,8 +204,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         repeater = __BuildControlrptpurGRN()
         parser.AddParsedSubObject(repeater)
         parser.AddParsedSubObject(New LiteralControl(vbCrLf & "                        "))
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
 
     <System.Diagnostics.DebuggerNonUserCode()>
@@ -231,7 +215,6 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Private Function __BuildControl__control55() As DataBoundLiteralControl
-        Dim result As DataBoundLiteralControl
         Dim ctrl As New DataBoundLiteralControl(8, 7)
         ctrl.TemplateControl = Me
         ctrl.SetStaticString(0, vbCrLf & vbCrLf & "                                    <tr id=""lstrow""   data-docno='")
@@ -243,8 +226,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         ctrl.SetStaticString(6, vbCrLf & "                                        </td>" & vbCrLf & "                                        <td style=""width:5%;"">" & vbCrLf & "                                        ")
         ctrl.SetStaticString(7, vbCrLf & "                                             ")
         AddHandler ctrl.DataBinding, AddressOf __DataBind__control55
-        result = ctrl
-        Return result
+        Return ctrl
     End Function
     
 End Class

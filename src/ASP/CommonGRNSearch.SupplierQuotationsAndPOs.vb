@@ -23,13 +23,13 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control26(ByVal __ctrl As System.Web.UI.Control)
         Dim literal As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control27()
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control28(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
@@ -52,7 +52,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         Me.divSupQuotation = ctrl
         ctrl.ID = "divSupQuotation"
         Dim child As System.Web.UI.WebControls.Repeater
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
         child = Me.__BuildControlrptQuotation()
         parser.AddParsedSubObject(child)
@@ -69,7 +69,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         ctrl.ID = "divQuotation"
         CType(ctrl, System.Web.UI.IAttributeAccessor).SetAttribute("style", "height: 100px; overflow: hidden; border: solid 1px #E0DCDC; margin-top: 2px;")
         Dim child As System.Web.UI.HtmlControls.HtmlGenericControl
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                       "))
         child = Me.__BuildControldivSupQuotation()
         parser.AddParsedSubObject(child)
@@ -79,7 +79,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control29(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(42755, 1731, True))
     End Sub
 
@@ -122,13 +122,13 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control30(ByVal __ctrl As System.Web.UI.Control)
         Dim literal As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control31()
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control32(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </tbody>" & vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
@@ -151,7 +151,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
         Me.divPO = ctrl
         ctrl.ID = "divPO"
         Dim child As System.Web.UI.WebControls.Repeater
-        Dim parser As System.Web.UI.IParserAccessor = CType(ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                            "))
         child = Me.__BuildControlrptsupPO()
         parser.AddParsedSubObject(child)
@@ -161,7 +161,7 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control33(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(Me.CreateResourceBasedLiteralControl(44486, 1607, True))
     End Sub
 
@@ -206,13 +206,13 @@ Partial Public Class pharmacystore_commongrnsearch_aspx
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control34(ByVal __ctrl As System.Web.UI.Control)
         Dim literal As System.Web.UI.DataBoundLiteralControl = Me.__BuildControl__control35()
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(literal)
     End Sub
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Private Sub __BuildControl__control36(ByVal __ctrl As System.Web.UI.Control)
-        Dim parser As System.Web.UI.IParserAccessor = CType(__ctrl, System.Web.UI.IParserAccessor)
+        Dim parser As System.Web.UI.IParserAccessor = __ctrl
         parser.AddParsedSubObject(New System.Web.UI.LiteralControl(vbCrLf & "                                    </table>" & vbCrLf & "                                "))
     End Sub
 
