@@ -865,8 +865,6 @@ Public Class PharmacyStore_CommonGRNSearch
             End If
             Dim ItemDesc As String = ""
             Dim SearchitemText As String = ""
-            ItemDesc = ""
-            SearchitemText = ""
             ItemDesc = txtItemSearch.Value.Trim()
             SearchitemText = hidsearchtxt.Value
             If SearchitemText <> "" Then
